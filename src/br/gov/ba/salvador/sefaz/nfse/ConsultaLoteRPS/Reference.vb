@@ -143,4 +143,8 @@ Namespace br.gov.ba.salvador.sefaz.nfse.ConsultaLoteRPS
             End Get
         End Property
     End Class
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub ConsultarLoteRPSCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultarLoteRPSCompletedEventArgs)
+    
 End Namespace

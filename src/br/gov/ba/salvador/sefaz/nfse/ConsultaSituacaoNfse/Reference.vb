@@ -138,4 +138,8 @@ Namespace br.gov.ba.salvador.sefaz.nfse.ConsultaSituacaoNfse
             End Get
         End Property
     End Class
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub ConsultarSituacaoNfseCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultarSituacaoNfseCompletedEventArgs)
+    
 End Namespace

@@ -197,4 +197,12 @@ Namespace br.gov.ba.salvador.sefaz.nfse.EnvioLoteRPS
             End Get
         End Property
     End Class
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub EnviarLoteRPSCompletedEventHandler(ByVal sender As Object, ByVal e As EnviarLoteRPSCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub EnviarLoteRPSComplementarCompletedEventHandler(ByVal sender As Object, ByVal e As EnviarLoteRPSComplementarCompletedEventArgs)
+    
 End Namespace
