@@ -30,7 +30,9 @@ Friend Module ComRegistration
                 misc.SetValue("", miscStatus.ToString())
             End Using
             Using typeLib As RegistryKey = key.CreateSubKey("TypeLib")
-                typeLib.SetValue("", Marshal.GetTypeLibGuidForAssembly(t.Assembly).ToString("B"))
+                ' The type library takes the assembly's Guid, as tlbexp does.
+                Dim typeLibId As GuidAttribute = CType(Attribute.GetCustomAttribute(t.Assembly, GetType(GuidAttribute)), GuidAttribute)
+                typeLib.SetValue("", New Guid(typeLibId.Value).ToString("B"))
             End Using
             Using ver As RegistryKey = key.CreateSubKey("Version")
                 ver.SetValue("", version.Major & "." & version.Minor)
