@@ -1,8 +1,10 @@
 #!/usr/bin/env bash
 # Runs a command in the environment that the control needs on these machines: a fresh Mono
-# certificate store holding a test company certificate with its private key, and an Xvfb display.
+# certificate store holding a test company certificate with its private key, an Xvfb display, and
+# the cities' web services answered by the stand-in (stubs/StandIn) through http_proxy.
 # Nothing it starts is left running. Usage: stubs/run.sh CMD [ARGS...]
 set -eu
+root=$(cd "$(dirname "$0")/.." && pwd)
 work=$(mktemp -d)
 export XDG_CONFIG_HOME="$work/config" MONO_IOMAP=all
 mkdir -p "$XDG_CONFIG_HOME"
@@ -26,5 +28,21 @@ Xvfb "$display" -screen 0 1024x768x24 -nolisten tcp >/dev/null 2>&1 &
 pids+=($!)
 export DISPLAY=$display
 for _ in $(seq 50); do [ -e "/tmp/.X11-unix/X${display#:}" ] && break; sleep 0.1; done
+
+# The cities' servers: a CA that Mono trusts, one server certificate naming every host of the URLs
+# in src/, and the stand-in listening as the HTTP proxy.
+dotnet build "$root/stubs/StandIn" -o "$work/standin" >/dev/null
+openssl req -x509 -newkey rsa:2048 -nodes -days 30 -subj "/CN=Stand-in CA" -keyout "$work/ca.key" -out "$work/ca.pem" 2>/dev/null
+san=$(grep -rhoE --include='*.vb' 'https?://[A-Za-z0-9.-]+' "$root/src" | sed -E 's|https?://||' | sort -u | sed 's/^/DNS:/' | paste -sd, -)
+openssl req -newkey rsa:2048 -nodes -subj "/CN=stand-in" -keyout "$work/server.key" -out "$work/server.csr" 2>/dev/null
+openssl x509 -req -in "$work/server.csr" -CA "$work/ca.pem" -CAkey "$work/ca.key" -CAcreateserial -days 30 \
+    -extfile <(echo "subjectAltName=$san") -out "$work/server.pem" 2>/dev/null
+openssl pkcs12 -export -in "$work/server.pem" -inkey "$work/server.key" -out "$work/server.pfx" -passout pass:standin \
+    -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1
+cert-sync --user "$work/ca.pem" >/dev/null
+mono "$work/standin/StandIn.exe" "$work/port" "$work/server.pfx" standin &
+pids+=($!)
+for _ in $(seq 100); do [ -s "$work/port" ] && break; sleep 0.1; done
+export http_proxy="http://127.0.0.1:$(cat "$work/port")/"
 
 "$@"
