@@ -2,7 +2,7 @@ Imports System.Security.Cryptography.X509Certificates
 Imports System.Security.Cryptography.Xml
 
 Public Class XmlSignerTests
-    Private Const Lote As String = "<?xml version=""1.0"" encoding=""ISO-8859-1""?>" &
+    Friend Const Lote As String = "<?xml version=""1.0"" encoding=""ISO-8859-1""?>" &
         "<EnviarLoteRpsEnvio xmlns=""http://www.abrasf.org.br/nfse.xsd""><LoteRps Id=""lote1""><NumeroLote>1</NumeroLote><ListaRps>" &
         "<Rps><InfRps Id=""rps1""><Numero>1</Numero></InfRps></Rps>" &
         "<Rps><InfRps Id=""rps2""><Numero>2</Numero></InfRps></Rps>" &

@@ -7,8 +7,8 @@ Imports System.Threading
 ''' listens on 127.0.0.1 as the HTTP proxy that http_proxy names, so the clients' URLs stay as they
 ''' are: plain http requests come with the full URL, and for https the client sends CONNECT and then
 ''' speaks TLS with a certificate for the host. Each SOAP request is answered in the shape its proxy
-''' declares, with a reply computed from the request (no NFS-e rules): the host the request was
-''' for, the operation received and each value received.
+''' declares, with a reply computed from the request (no NFS-e rules): the host and path the
+''' request was for, the operation received and each value received.
 ''' Usage: StandIn PORTFILE PFX PASSWORD (the chosen port is written to PORTFILE).
 ''' </summary>
 Module StandIn
@@ -31,6 +31,7 @@ Module StandIn
             Using cliente
                 Dim stream As Stream = cliente.GetStream()
                 Dim host As String = Nothing
+                Dim caminho As String
                 Do
                     Dim cabecalhos As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
                     Dim linha As String = LerCabecalho(stream, cabecalhos)
@@ -44,7 +45,11 @@ Module StandIn
                         stream = ssl
                         Continue Do
                     End If
-                    If partes(1).StartsWith("http") Then host = New Uri(partes(1)).Host
+                    caminho = partes(1)
+                    If caminho.StartsWith("http") Then
+                        host = New Uri(caminho).Host
+                        caminho = New Uri(caminho).AbsolutePath
+                    End If
                     If cabecalhos.ContainsKey("Expect") Then
                         Escrever(stream, "HTTP/1.1 100 Continue" & vbCrLf & vbCrLf)
                     End If
@@ -60,7 +65,7 @@ Module StandIn
                     Dim status As String = "200 OK"
                     Dim resposta As String
                     Try
-                        resposta = Responder(Encoding.UTF8.GetString(corpo), host, acao)
+                        resposta = Responder(Encoding.UTF8.GetString(corpo), host, caminho, acao)
                     Catch ex As Exception
                         status = "500 Internal Server Error"
                         resposta = ex.Message
@@ -108,7 +113,7 @@ Module StandIn
     ''' Builds the reply envelope. Wrapped operations answer with the wrapper's name less "Request"
     ''' plus "Response"; bare ones (the NF-e services, SOAP 1.2) take the operation from the action.
     ''' </summary>
-    Private Function Responder(ByVal xml As String, ByVal host As String, ByVal acao As String) As String
+    Private Function Responder(ByVal xml As String, ByVal host As String, ByVal caminho As String, ByVal acao As String) As String
         Dim pedido As New XmlDocument
         pedido.LoadXml(xml)
         Dim soap As String = pedido.DocumentElement.NamespaceURI
@@ -129,6 +134,7 @@ Module StandIn
         Dim raiz As XmlElement = saida.CreateElement("RespostaStandIn")
         saida.AppendChild(raiz)
         raiz.AppendChild(saida.CreateElement("Host")).InnerText = host
+        raiz.AppendChild(saida.CreateElement("Caminho")).InnerText = caminho
         raiz.AppendChild(saida.CreateElement("Operacao")).InnerText = operacao
         Dim valores As New List(Of XmlElement)
         For Each cabec As XmlElement In pedido.SelectNodes("/soap:Envelope/soap:Header/*/*", ns)
