@@ -24,7 +24,8 @@ export TEST_CERT_PEM="$work/empresa.pem"
 
 # Display for the control's windows.
 display=:$((RANDOM % 400 + 100))
-Xvfb "$display" -screen 0 1024x768x24 -nolisten tcp >/dev/null 2>&1 &
+while [ -e "/tmp/.X${display#:}-lock" ]; do display=:$((RANDOM % 400 + 100)); done
+Xvfb "$display" -screen 0 1024x768x24 -nolisten tcp -noreset >/dev/null 2>&1 &
 pids+=($!)
 export DISPLAY=$display
 for _ in $(seq 50); do [ -e "/tmp/.X11-unix/X${display#:}" ] && break; sleep 0.1; done
