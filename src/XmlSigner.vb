@@ -39,11 +39,12 @@ Public Class XmlSigner
     Public Function SignFromFile(ByVal xmlFile As String, ByVal Uri As String) As Boolean
         Try
             Dim doc As New XmlDocument()
-            Dim reader As New XmlTextReader(xmlFile)
-            reader.XmlResolver = Nothing
-            doc.PreserveWhitespace = False
-            doc.Load(reader)
-            reader.Close()
+            Using reader As New XmlTextReader(xmlFile)
+                reader.XmlResolver = Nothing
+                doc.PreserveWhitespace = False
+                doc.Load(reader)
+                reader.Close()
+            End Using
             Return SignDoc(doc, Uri)
         Catch ex As Exception
             msgError = ex.Message
@@ -150,11 +151,12 @@ Public Class XmlSigner
     Public Function IsValidXML(ByVal xmlFile As String) As Boolean
 
         Dim doc As New XmlDocument()
-        Dim reader As New XmlTextReader(xmlFile)
-        reader.XmlResolver = Nothing
-        doc.PreserveWhitespace = True
-        doc.Load(reader)
-        reader.Close()
+        Using reader As New XmlTextReader(xmlFile)
+            reader.XmlResolver = Nothing
+            doc.PreserveWhitespace = True
+            doc.Load(reader)
+            reader.Close()
+        End Using
 
         ' Get the element containing the signature. 
         Dim nl As XmlNodeList = doc.GetElementsByTagName("Signature")
@@ -201,7 +203,7 @@ Public Class XmlSigner
 
                         Dim buscaID = "id"
                         For nI As Integer = 0 To nodeAttributes.Count - 1
-                            If nodeAttributes.Item(nI).Name = buscaID Then
+                            If nodeAttributes.Item(nI).Name.ToLower() = buscaID Then
                                 Ids = "#" & nodeAttributes.Item(nI).Value
                                 Exit For
                             End If

@@ -125,6 +125,7 @@ Public Class XmlSignerTests
             Assert.Equal("", uc.XmlSigner.msgError)
             Dim assinado = Carregar(uc.XmlSigner.xmlSigned)
             Assert.Equal("Signature", assinado.DocumentElement.LastChild.LocalName)
+            Assert.Equal("#lote1", CType(Assinaturas(assinado).Single().SignedInfo.References(0), Reference).Uri)
             Assert.True(uc.XmlSigner.IsValidXML(Salvar(uc.XmlSigner.xmlSigned)))
         End Using
     End Sub
