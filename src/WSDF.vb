@@ -19,12 +19,12 @@ Public Class WSDF
         Me.Versao = "2.00"
     End Sub
 
-    Public Overrides Function ConsultaLoteRPS(ByVal sXml As System.String) As System.Boolean
+    Public Overrides Function ConsultaLoteRPS(ByVal xmlIn As String) As Boolean
         ' Sends nothing, always returns False and leaves msgError unchanged.
         Return False
     End Function
 
-    Public Overrides Function ConsultaNfseRPS(ByVal sXml As System.String) As System.Boolean
+    Public Overrides Function ConsultaNfseRPS(ByVal xmlIn As String) As Boolean
         Return False
     End Function
 

@@ -13,7 +13,7 @@ Public Class WsSP
     Private Sub SetupWS(ByVal ws As LoteRpsService)
         url = If(Me.isHomologacao, "http://treinamento.dsfweb.com.br/WsNFe2/LoteRps.jws", "http://www.issdigitalsod.com.br/WsNFe2/LoteRps.jws")
         ws.ClientCertificates.Clear()
-        ws.ClientCertificates.Add(CType(oCertificateSelector.GetCertificate(), X509Certificate))
+        ws.ClientCertificates.Add(oCertificateSelector.GetCertificate())
         ws.PreAuthenticate = True
         ws.Url = url
         ws.Proxy = WebProxy.GetDefaultProxy

@@ -13,7 +13,7 @@ Public Class WsTeresina
     Private Sub SetupWS(ByVal ws As LoteRpsService)
         url = If(Me.isHomologacao, "", "http://www.issdigitalthe.com.br/WsNFe2/LoteRps.jws")
         ws.ClientCertificates.Clear()
-        ws.ClientCertificates.Add(CType(oCertificateSelector.GetCertificate(), X509Certificate))
+        ws.ClientCertificates.Add(oCertificateSelector.GetCertificate())
         ws.PreAuthenticate = True
         ws.Url = url
         ws.Proxy = WebProxy.GetDefaultProxy
